@@ -109,7 +109,8 @@ Public Class [Global]
         Try
             ' A missing file returns quietly, with no message.
             If Not File.Exists(filepath) Then Return
-            Process.Start("notepad.exe", filepath)
+            ' Quoted, so that the path reaches the viewer whole (Mono parses the arguments as a shell would).
+            Process.Start("notepad.exe", """" & filepath & """")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

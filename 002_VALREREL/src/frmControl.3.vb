@@ -241,6 +241,8 @@ Partial Public Class frmControl
   Private Sub ShowCOMSetupDialog()
     _frmCommSetup = frmCommSetup.GetInstance()
     _frmCommSetup.ShowDialog()
+    ' Mono leaves this form disabled when the dialog ends by hiding itself.
+    Me.Enabled = True
   End Sub
 
   Private Sub ShowAboutDialog()

@@ -775,6 +775,8 @@ Partial Public Class frmControl
     ''' sighting causes one restart.
     ''' </summary>
     Private Sub timerSerialInterrupt_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerSerialInterrupt.Tick
+        ' Mono's SerialPort never raises DataReceived, so waiting bytes are read from here.
+        If rs232.IsOpen AndAlso rs232.BytesToRead > 0 Then rs232__DataReceived(rs232, Nothing)
         If (enableTimerSerial = True) Then
             enableTimerSerial = False
             InitialisePortActivityTime()    'set timeout

@@ -1161,7 +1161,7 @@ Partial Class frmControl
         Me.lblRTTide.ForeColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(90, Byte), Integer), CType(CType(240, Byte), Integer))
         Me.lblRTTide.Location = New System.Drawing.Point(48, 206)
         Me.lblRTTide.Name = "lblRTTide"
-        Me.lblRTTide.Size = New System.Drawing.Size(560, 106)
+        Me.lblRTTide.Size = New System.Drawing.Size(560, 132)
         Me.lblRTTide.TabIndex = 38
         Me.lblRTTide.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -1171,7 +1171,7 @@ Partial Class frmControl
         Me.lblRTTime.ForeColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(90, Byte), Integer), CType(CType(240, Byte), Integer))
         Me.lblRTTime.Location = New System.Drawing.Point(48, 378)
         Me.lblRTTime.Name = "lblRTTime"
-        Me.lblRTTime.Size = New System.Drawing.Size(560, 110)
+        Me.lblRTTime.Size = New System.Drawing.Size(560, 132)
         Me.lblRTTime.TabIndex = 37
         Me.lblRTTime.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
