@@ -1,12 +1,12 @@
 #!/usr/bin/env bash
 # Serial line stand-in: a pseudo-terminal pair from socat whose program end is /dev/ttyS<N>
-# (N from SERIAL_LINE_NUMBER, 90 unless set) and whose other end runs the meter stand-in
-# (stubs/MeterStandIn). It also makes the Mono config that lets SerialPort.Open work on a
-# pseudo-terminal, and puts the text viewer stand-in (stubs/bin/notepad.exe) on PATH.
+# and whose other end runs the meter stand-in (stubs/MeterStandIn). N is 90 unless
+# SERIAL_LINE_NUMBER names others ("90 91" gives two lines, each with a meter of its own).
+# It also makes the Mono config that lets SerialPort.Open work on a pseudo-terminal, and puts
+# the text viewer stand-in (stubs/bin/notepad.exe) on PATH.
 #   bash stubs/serial-line.sh COMMAND...   runs COMMAND with the line up, then takes it down
 set -eu
 here=$(cd "$(dirname "$0")" && pwd)
-port=/dev/ttyS${SERIAL_LINE_NUMBER:-90}
 meter=$here/MeterStandIn/bin/Debug/net48/MeterStandIn.exe
 [ -f "$meter" ] || dotnet build "$here/MeterStandIn/MeterStandIn.vbproj" >&2
 run=$(mktemp -d)
@@ -16,9 +16,12 @@ run=$(mktemp -d)
   echo '  <dllmap dll="MonoPosixHelper"><dllentry dll="libc.so.6" name="set_signal" target="abs"/></dllmap>'
   sed -e '/<\/\?configuration>/d' /etc/mono/config
   echo '</configuration>'; } > "$run/mono-config"
-socat pty,raw,echo=0,link="$port" EXEC:"mono $meter" &
-line=$!
-trap 'kill $line 2>/dev/null; rm -rf "$run"' EXIT
-for _ in $(seq 50); do [ -e "$port" ] && break; sleep 0.1; done
+lines=
+trap 'kill $lines 2>/dev/null; rm -rf "$run"' EXIT
+for n in ${SERIAL_LINE_NUMBER:-90}; do
+  socat pty,raw,echo=0,link=/dev/ttyS$n EXEC:"mono $meter" &
+  lines="$lines $!"
+  for _ in $(seq 50); do [ -e /dev/ttyS$n ] && break; sleep 0.1; done
+done
 export MONO_CONFIG=$run/mono-config MONO_IOMAP=all PATH=$here/bin:$PATH
 "$@"

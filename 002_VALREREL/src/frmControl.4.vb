@@ -203,7 +203,7 @@ Partial Public Class frmControl
                     Case Mode.SETUP
                         btnApplySetup.Enabled = True
                         btnRefreshSetup.Enabled = True
-                        EnableFileMenu(False)
+                        EnableFileMenu(True)
                         RefreshSetup()  'retrieve setup post-operation
                         ShowStatusIndicators(False) 'hide the indicators
                         MarkSetupInputsAsClean()    'restore focus to other controls but still disable them
