@@ -32,7 +32,6 @@ Public Module Ui
     ''' <summary>The program's main window with a session open and the setup read.</summary>
     Public Function Connected() As frmControl
         Dim unused = Program.Value
-        WaitFor(Function() [Global].hControl IsNot Nothing AndAlso ([Global].hCommSetup Is Nothing OrElse [Global].hCommSetup.Visible OrElse [Global].hControl.lblStatus.Text = "Connected"))
         Dim form As frmControl = [Global].hControl
         If form.lblStatus.Text <> "Connected" Then
             If Not [Global].hCommSetup.Visible Then Post(form, Sub() form.miNewConnection.PerformClick())
