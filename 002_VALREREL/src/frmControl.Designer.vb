@@ -829,7 +829,7 @@ Partial Class frmControl
         '
         Me.btnDBrowse.Location = New System.Drawing.Point(544, 26)
         Me.btnDBrowse.Name = "btnDBrowse"
-        Me.btnDBrowse.Size = New System.Drawing.Size(64, 20)
+        Me.btnDBrowse.Size = New System.Drawing.Size(64, 23)
         Me.btnDBrowse.TabIndex = 0
         Me.btnDBrowse.Text = "Browse..."
         Me.ttGeneral.SetToolTip(Me.btnDBrowse, "Select a directory where the logged data will be stored")
@@ -1070,7 +1070,7 @@ Partial Class frmControl
         '
         Me.btnRTBrowse.Location = New System.Drawing.Point(544, 21)
         Me.btnRTBrowse.Name = "btnRTBrowse"
-        Me.btnRTBrowse.Size = New System.Drawing.Size(64, 20)
+        Me.btnRTBrowse.Size = New System.Drawing.Size(64, 23)
         Me.btnRTBrowse.TabIndex = 0
         Me.btnRTBrowse.Text = "Browse..."
         Me.ttGeneral.SetToolTip(Me.btnRTBrowse, "Select a directory where the logged data will be stored")
