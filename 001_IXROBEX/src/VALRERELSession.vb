@@ -48,6 +48,7 @@ Public Class VALRERELSession
             _rs232 = portcontrol
             _setup = New VALRERELSetup
             _setup = setup
+            _sPortName = port
             With _rs232
                 .BaudRate = baud
                 If (Not .IsOpen) Then
@@ -72,6 +73,7 @@ Public Class VALRERELSession
             _rs232 = New IO.Ports.SerialPort
             _rs232.BaudRate = baud
             _rs232.PortName = port
+            _sPortName = port
             _rs232.Open()
             _setup = New VALRERELSetup
         Catch ex As Exception
@@ -259,7 +261,7 @@ Public Class VALRERELSession
     '---------------------------------------------------------------
     Public Function RetriveSetup() As String
         Try
-            _sCommand = "&*SETUP"
+            _sCommand = "&*SETUP" & vbCrLf
             _rs232.Write(_sCommand)
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -50,7 +50,7 @@ Public Class LibraryPartTests
     Private Shared Function ReadUntil(ByVal port As SerialPort, ByVal marker As String) As String
         Dim text As String = ""
         Assert.True(WaitFor(Function()
-                                text &= port.ReadExisting()
+                                text &= If(port.BytesToRead > 0, port.ReadExisting(), "")
                                 Return text.Contains(marker)
                             End Function, 10), "the unit did not answer " & marker & ": " & text)
         Return text
@@ -87,6 +87,12 @@ Public Class LibraryPartTests
             Assert.Equal("&*OUTINT / 5" & vbCrLf, session.Command)
             Assert.Matches("\d\d:\d\d:\d\d \d\.\d{3}\r\n", ReadUntil(session.Port, "OUTINT = 5 SEC") & ReadUntil(session.Port, vbCrLf))
             session.RealTimeDownload(0)
+
+            session.Disconnect()
+            Assert.True(Start(AddressOf session.Connect).Join(10000), "Connect showed a message")
+            Assert.True(session.Port.IsOpen)
+            session.RetriveSetup()
+            Assert.Contains("LOGINT = 15 MIN", ReadUntil(session.Port, "PROBE STATUS"))
         Finally
             session.Dispose()
         End Try
