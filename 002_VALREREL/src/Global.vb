@@ -100,6 +100,7 @@ Public Class [Global]
             Next
             sw.Close()
         Catch ex As Exception
+            MsgBox("Error writing formatted output file.", MsgBoxStyle.Exclamation)
         Finally
             If sw IsNot Nothing Then sw.Close() : sw = Nothing
         End Try

@@ -21,6 +21,7 @@ Partial Public Class frmControl
     btnApplySetup.Enabled = False
     _dTimeOut = 5
     _iRTFlushLimit = 10
+    InitialiseRanges()
     _eMode = frmControl.Mode.NONE
     DisableControl()
     HideTime()
@@ -231,8 +232,8 @@ Partial Public Class frmControl
     _iClockLow = 1
     _i4mAHigh = 999
     _i4mALow = 1
-    _i20mAHigh = 1
-    _i20mALow = 2999
+    _i20mAHigh = 2999
+    _i20mALow = 1
     _iProbeLevelHigh = 16969
     _iProbeLevelLow = 1
     Exit Sub
@@ -734,20 +735,21 @@ Partial Public Class frmControl
       If input.Trim().Length = 0 Then Return False
       'tests to see if the input is a numerical value.
       If IsNumeric(input) = False Then Return False
+      data = CShort(input)
       'select the ranges 
       Select Case inputsrc
         Case frmControl.Control.CLOCK
           lower = Me._iClockLow
           upper = Me._iClockHigh
         Case frmControl.Control.MADIS4
-          lower = Me._iClockLow
-          upper = Me._iClockHigh
+          lower = Me._i4mALow
+          upper = Me._i4mAHigh
         Case frmControl.Control.MADIS20
-          lower = Me._iClockLow
-          upper = Me._iClockHigh
+          lower = Me._i20mALow
+          upper = Me._i20mAHigh
         Case frmControl.Control.PROBELEVEL
-          lower = Me._iClockLow
-          upper = Me._iClockHigh
+          lower = Me._iProbeLevelLow
+          upper = Me._iProbeLevelHigh
       End Select
       'tests to see if the input is within the current range
       Return Not ((data < lower) OrElse (data > upper))

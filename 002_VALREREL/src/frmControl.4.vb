@@ -139,12 +139,12 @@ Partial Public Class frmControl
                                 strBuffer = ""
                             End If
 
-                            _sCurrentLine = ""           'reset current line
+                            _sCurrentLine = strBuffer    'keep the start of the next line
                         End If
-                        ' Any CRLF found clears the buffer, whether or not a line was taken. Only
-                        ' the first CRLF-terminated line in a buffer is used; text after it is not
-                        ' carried over.
-                        If iEnd <> -1 Then _sCurrentLine = ""     'reset current line
+                        ' Only the first CRLF-terminated line in a buffer is used. The text after it
+                        ' is carried over, unless the line holds "OUT". A line too short for a
+                        ' reading is dropped.
+                        If iEnd <> -1 AndAlso iEnd <= iBlockSize Then _sCurrentLine = _sCurrentLine.Substring(iEnd + 2)
                 End Select
 
 
@@ -470,9 +470,12 @@ Partial Public Class frmControl
             EnableAllTabs()
             cmbOutputFormat.Enabled = True
             txtRTFileName.Enabled = True
+            cbRTSave.Enabled = True
+            EnableFileMenu(True)
             If Not _session Is Nothing Then
                 _session.RealTimeDownload(0)
             End If
+            MsgBox(exp.Message)
         End Try
 
     End Sub

@@ -19,36 +19,37 @@ Public Class smsMenu
         ' field list.
         If TextBox1.Text.Length = 0 Then
             TextBox1.Text = "NOP"
-        Else
+        ElseIf TextBox1.Text.StartsWith("0") Then
             ' Drops the leading 0 and adds the country code, e.g. 0412345678 becomes +61412345678.
+            ' A contact already converted by an earlier Apply is left as it is.
             TextBox1.Text = TextBox1.Text.Remove(0, 1)
             TextBox1.Text = "+61" + TextBox1.Text
         End If
 
         If TextBox2.Text.Length = 0 Then
             TextBox2.Text = "NOP"
-        Else
+        ElseIf TextBox2.Text.StartsWith("0") Then
             TextBox2.Text = TextBox2.Text.Remove(0, 1)
             TextBox2.Text = "+61" + TextBox2.Text
         End If
 
         If TextBox3.Text.Length = 0 Then
             TextBox3.Text = "NOP"
-        Else
+        ElseIf TextBox3.Text.StartsWith("0") Then
             TextBox3.Text = TextBox3.Text.Remove(0, 1)
             TextBox3.Text = "+61" + TextBox3.Text
         End If
 
         If TextBox4.Text.Length = 0 Then
             TextBox4.Text = "NOP"
-        Else
+        ElseIf TextBox4.Text.StartsWith("0") Then
             TextBox4.Text = TextBox4.Text.Remove(0, 1)
             TextBox4.Text = "+61" + TextBox4.Text
         End If
 
         If TextBox5.Text.Length = 0 Then
             TextBox5.Text = "NOP"
-        Else
+        ElseIf TextBox5.Text.StartsWith("0") Then
             TextBox5.Text = TextBox5.Text.Remove(0, 1)
             TextBox5.Text = "+61" + TextBox5.Text
         End If
@@ -170,16 +171,18 @@ Public Class smsMenu
             Exit Sub
         End If
 
-        ' A length or prefix failure does not disable Apply here. ButtonApply_MouseMove disables
-        ' it from the box flags.
+        ' Each failure disables Apply, so it cannot be pressed with the invalid entry, by mouse
+        ' or by keyboard.
         If TextBox1.Text.Length <> 10 Then
             MessageBox.Show("Mobile no must be 10 char long, starting with 04")
+            ButtonApply.Enabled = False
             box1 = False
             Exit Sub
         End If
 
         If TextBox1.Text.StartsWith("04") = False Then
             MessageBox.Show("Mobile no must start with 04")
+            ButtonApply.Enabled = False
             box1 = False
             Exit Sub
         End If
@@ -210,12 +213,14 @@ Public Class smsMenu
 
         If TextBox2.Text.Length <> 10 Then
             MessageBox.Show("Mobile no must be 10 char long, starting with 04")
+            ButtonApply.Enabled = False
             box2 = False
             Exit Sub
         End If
 
         If TextBox2.Text.StartsWith("04") = False Then
             MessageBox.Show("Mobile no must start with 04")
+            ButtonApply.Enabled = False
             box2 = False
             Exit Sub
         End If
@@ -244,12 +249,14 @@ Public Class smsMenu
 
         If TextBox3.Text.Length <> 10 Then
             MessageBox.Show("Mobile no must be 10 char long, starting with 04")
+            ButtonApply.Enabled = False
             box3 = False
             Exit Sub
         End If
 
         If TextBox3.Text.StartsWith("04") = False Then
             MessageBox.Show("Mobile no must start with 04")
+            ButtonApply.Enabled = False
             box3 = False
             Exit Sub
         End If
@@ -278,12 +285,14 @@ Public Class smsMenu
 
         If TextBox4.Text.Length <> 10 Then
             MessageBox.Show("Mobile no must be 10 char long, starting with 04")
+            ButtonApply.Enabled = False
             box4 = False
             Exit Sub
         End If
 
         If TextBox4.Text.StartsWith("04") = False Then
             MessageBox.Show("Mobile no must start with 04")
+            ButtonApply.Enabled = False
             box4 = False
             Exit Sub
         End If
@@ -312,12 +321,14 @@ Public Class smsMenu
 
         If TextBox5.Text.Length <> 10 Then
             MessageBox.Show("Mobile no must be 10 char long, starting with 04")
+            ButtonApply.Enabled = False
             box5 = False
             Exit Sub
         End If
 
         If TextBox5.Text.StartsWith("04") = False Then
             MessageBox.Show("Mobile no must start with 04")
+            ButtonApply.Enabled = False
             box5 = False
             Exit Sub
         End If

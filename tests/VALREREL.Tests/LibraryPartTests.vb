@@ -29,6 +29,7 @@ Public Class LibraryPartTests
                            day.Checked = True
                        Next
                        menu.ButtonApply.PerformClick()
+                       menu.ButtonApply.PerformClick()
                    End Sub)
         Assert.True(WaitFor(Function() Not menu.Visible), "Apply did not close the dialog")
         Assert.Equal(DialogResult.OK, menu.DialogResult)
@@ -43,6 +44,7 @@ Public Class LibraryPartTests
                    End Sub)
         Post(menu, Sub() menu.TextBox2.Focus())
         Assert.Contains("Mobile no must start with 04", Answer("OK"))
+        Assert.True(WaitFor(Function() Not menu.ButtonApply.Enabled), "Apply stayed enabled")
         OnUi(menu, Sub() menu.ButtonCancel.PerformClick())
         Assert.True(WaitFor(Function() Not menu.Visible))
     End Sub

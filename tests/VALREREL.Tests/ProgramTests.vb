@@ -109,6 +109,17 @@ Public Class ProgramTests
                    End Sub)
     End Sub
 
+    <Fact> Public Sub SetupInputIsCheckedAgainstTheRangeOfItsControl()
+        Dim form As frmControl = Connected()
+        Dim valid As Func(Of String, frmControl.Control, Boolean) = Function(input, source) CBool(CallPrivate(form, "IsValidSetupInput", input, source))
+        Assert.True(valid("10", frmControl.Control.CLOCK))
+        Assert.False(valid("31", frmControl.Control.CLOCK))
+        Assert.True(valid("500", frmControl.Control.MADIS4))
+        Assert.True(valid("1200", frmControl.Control.MADIS20))
+        Assert.True(valid("600", frmControl.Control.PROBELEVEL))
+        Assert.False(valid("", frmControl.Control.PROBELEVEL))
+    End Sub
+
     <Fact> Public Sub LoggedDownloadWritesTheRecordsToTheFile()
         Dim form As frmControl = Connected()
         Dim dir As String = TempFolder()
@@ -155,10 +166,14 @@ Public Class ProgramTests
         OnUi(form, Sub() form.cmbOutputInterval.Text = "5")
         Assert.True(WaitFor(Function() Regex.IsMatch(form.lblRTTime.Text, "^\d\d:\d\d:\d\d$") AndAlso Regex.IsMatch(form.lblRTTide.Text, "^\d\.\d{3} m$")), "no line was shown")
         Assert.False(form.tpSetup.Enabled)
-        Assert.True(WaitFor(Function() IO.File.Exists(file), 80), "the lines were not saved")
+        ' A busy window lets two readings or more come in one chunk: none of them is lost.
+        OnUi(form, Sub() Thread.Sleep(11000))
+        Assert.True(WaitFor(Function() IO.File.Exists(file), 100), "the lines were not saved")
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.Equal(11, lines.Length)
         Assert.All(lines, Sub(l) Assert.Matches("^\d\d/\d\d/\d{4} TIDE AT \d\d:\d\d:\d\d T=\d\.\d{3}$", l))
+        Dim times As Date() = lines.Select(Function(l) Date.Parse(l.Substring(19, 8))).ToArray()
+        Assert.All(times.Skip(1).Zip(times, Function(t, previous) (t - previous).TotalSeconds), Sub(gap) Assert.InRange(gap, 4, 6))
         OnUi(form, Sub() form.cmbOutputInterval.Text = "0")
         Assert.Equal("", form.lblRTTime.Text)
         Assert.True(form.tpSetup.Enabled AndAlso form.cmbOutputFormat.Enabled)
