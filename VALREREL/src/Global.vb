@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.IO.Ports
-Imports VALREREL.CLIB.Cdaq
 
 Public Class [Global]
 
@@ -29,7 +27,6 @@ Public Class [Global]
     End Sub
 
     Public Shared Sub FillCommPortCombo(ByVal box As ComboBox)
-        Dim objPort As New SerialPort()
         Try
             box.Items.Clear()
             Dim strPort As String
@@ -39,14 +36,9 @@ Public Class [Global]
             Next
             ' The sort is by text, so "COM10" comes before "COM2".
             box.Sorted = True
-            objPort.Close()
         Catch ex As Exception
             box.Items.Add("(NONE)")
         Finally
-            If Not objPort Is Nothing Then
-                objPort.Dispose()
-                objPort = Nothing
-            End If
             ' When no ports are found and nothing throws, the box stays empty with nothing
             ' selected.
             If box.Items.Count > 0 Then
