@@ -51,7 +51,7 @@ Partial Public Class frmControl
         Finalise()  'terminate the session and save working parameters
     End Sub
 
-    Private Sub rs232__DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles rs232.DataReceived
+    Private Sub rs232_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles rs232.DataReceived
         'Retrieve any data that has been received, decide how to format it, then display it
 
         Dim strInput As String = ""
@@ -779,7 +779,7 @@ Partial Public Class frmControl
     ''' </summary>
     Private Sub timerSerialInterrupt_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerSerialInterrupt.Tick
         ' Mono's SerialPort never raises DataReceived, so waiting bytes are read from here.
-        If rs232.IsOpen AndAlso rs232.BytesToRead > 0 Then rs232__DataReceived(rs232, Nothing)
+        If rs232.IsOpen AndAlso rs232.BytesToRead > 0 Then rs232_DataReceived(rs232, Nothing)
         If (enableTimerSerial = True) Then
             enableTimerSerial = False
             InitialisePortActivityTime()    'set timeout

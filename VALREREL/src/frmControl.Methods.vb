@@ -46,7 +46,7 @@ Partial Public Class frmControl
       _alReceivedData = Nothing
     End If
 
-    If _alRealTimeFlushData Is Nothing = False Then
+    If _alRealTimeFlushData IsNot Nothing Then
       _alRealTimeFlushData = Nothing
     End If
 
@@ -91,11 +91,10 @@ Partial Public Class frmControl
     Dim folderdlg As New FolderBrowserDialog()
     'initialise
     Try
-      Dim downloaddir As String = Me.txtDownloadDir.Text
       folderdlg.Description = "Please select or create a folder to where the logged data will be saved."
       ' If the dialog is cancelled, the text box keeps its old path. Finally disposes the dialog
       ' on that early exit as well.
-      folderdlg.SelectedPath = downloaddir
+      folderdlg.SelectedPath = Me.txtDownloadDir.Text
       'now open the folder browser and see if the want the default or not
       If folderdlg.ShowDialog <> DialogResult.OK Then Exit Sub
       'ok at this point update the dir text edit box
@@ -112,11 +111,10 @@ Partial Public Class frmControl
     Dim folderdlg As New FolderBrowserDialog()
     'initialise
     Try
-      Dim downloaddir As String = Me.txtRTDownloadDir.Text
       folderdlg.Description = "Please select or create a folder to where the real-time data will be saved."
       ' If the dialog is cancelled, the text box keeps its old path. Finally disposes the dialog
       ' on that early exit as well.
-      folderdlg.SelectedPath = downloaddir
+      folderdlg.SelectedPath = Me.txtRTDownloadDir.Text
       'now open the folder browser and see if the want the default or not
       If folderdlg.ShowDialog <> DialogResult.OK Then Exit Sub
       'ok at this point update the dir text edit box
@@ -236,7 +234,6 @@ Partial Public Class frmControl
     _i20mALow = 1
     _iProbeLevelHigh = 16969
     _iProbeLevelLow = 1
-    Exit Sub
   End Sub
 
   Private Sub ShowCOMSetupDialog()
@@ -550,8 +547,8 @@ Partial Public Class frmControl
   ''' </summary>
   Public Sub RetrieveTimeAndTide(ByVal line As String, ByRef time As String, ByRef tide As String)
 
-    Dim elements As New ArrayList()
-    Dim tidelevel As Double = New Double()
+    Dim elements As ArrayList
+    Dim tidelevel As Double
     Try
       Dim outputFormat As Integer = CInt(Me.cmbOutputFormat.Text)
       elements = [Global].RemoveBlankElements(Split(line))
@@ -570,25 +567,21 @@ Partial Public Class frmControl
             time = elements(3) & ":" & elements(4) & ":" & elements(5)
             tide = elements(6)
           End If
-          Exit Select
         Case 2
           If elements.Count >= 2 Then
             time = elements(0)
             tide = elements(1)
           End If
-          Exit Select
         Case 3, 4, 7, 8
           If elements.Count >= 3 Then
             time = elements(1)
             tide = elements(2)
           End If
-          Exit Select
         Case 5, 6
           If elements.Count >= 3 Then
             time = elements(2)
             tide = elements(0)
           End If
-          Exit Select
         Case 9
           If elements.Count >= 5 Then
             time = elements(2)
@@ -598,7 +591,6 @@ Partial Public Class frmControl
             tidelevel /= 1000
             tide = tidelevel.ToString()
           End If
-          Exit Select
         Case 10
           If elements.Count >= 5 Then
             time = elements(3)
@@ -608,10 +600,7 @@ Partial Public Class frmControl
             p = p.Substring(2)
             tide = p
           End If
-          Exit Select
-
       End Select
-      Exit Sub
     Catch e As Exception
       MsgBox(e.Message)
     Finally
@@ -693,7 +682,7 @@ Partial Public Class frmControl
     With System.DateTime.Now.Subtract(_dtInitialSessionTime)
       Dim sTime As String
       Try
-        sTime = CType(IIf((.Hours < 10), "0", ""), String)
+        sTime = IIf((.Hours < 10), "0", "")
         sTime += .Hours.ToString() + ":"
         sTime += IIf((.Minutes < 10), "0", "")
         sTime += .Minutes.ToString() + ":"
@@ -715,8 +704,8 @@ Partial Public Class frmControl
   Private Function GenerateFileName() As String
     Try
       Dim input As String
-      input = CType(IIf((DateAndTime.Now.Day < 10), CType("0" + CType(DateAndTime.Now.Day, String), String), CType(DateAndTime.Now.Day, String)), String)
-      input += IIf((DateAndTime.Now.Month < 10), CType("0" + CType(DateAndTime.Now.Month, String), String), CType(DateAndTime.Now.Month, String))
+      input = IIf((DateAndTime.Now.Day < 10), "0" + CType(DateAndTime.Now.Day, String), CType(DateAndTime.Now.Day, String))
+      input += IIf((DateAndTime.Now.Month < 10), "0" + CType(DateAndTime.Now.Month, String), CType(DateAndTime.Now.Month, String))
       input += CType(DateAndTime.Now.Year, String).Substring(2)
       Return input
     Catch e As Exception
