@@ -46,7 +46,6 @@ Public Class VALRERELSession
     Public Sub New(ByVal portcontrol As IO.Ports.SerialPort, ByVal port As String, ByVal baud As Integer, ByVal setup As VALRERELSetup)
         Try
             _rs232 = portcontrol
-            _setup = New VALRERELSetup
             _setup = setup
             _sPortName = port
             With _rs232

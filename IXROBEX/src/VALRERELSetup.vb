@@ -84,7 +84,6 @@ Public Class VALRERELSetup
         _sReject = setup.Reject
         _sBattery = setup.Battery
         _sProbeValue = setup.ProbeValue
-        _sOutFormat = setup.OutFormat
         _sOutInt = setup.OutInt
     End Sub
 
@@ -123,8 +122,8 @@ Public Class VALRERELSetup
         '   array would be 17 elements
         '   increment through the array elements and break the lines into
         '       individual words by splitting on the blank character.
-        Dim alResults As ArrayList = New ArrayList
-        Dim alValues As ArrayList = New ArrayList
+        Dim alResults As ArrayList
+        Dim alValues As ArrayList
         Dim i As Short
         Dim j As Short
 
